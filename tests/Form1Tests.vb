@@ -47,7 +47,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartOpensTheWindowWithThePlayerAndSevenButtons()
-        Dim controls As New List(Of String)
+        Dim shown As String = Nothing
         Dim program As New Threading.Thread(
             Sub()
                 Dim timer As New Timer With {.Interval = 500}
@@ -56,18 +56,15 @@ Public Class Form1Tests
                         Dim window As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Windows Media Player Revamped" AndAlso f IsNot form)
                         If window Is Nothing Then Return
                         timer.Stop()
-                        controls.AddRange(From c As Control In window.Controls Select c.GetType().Name & " " & c.Text)
+                        shown = String.Join(",", From c As Control In window.Controls Select If(TypeOf c Is Button, c.Text, c.GetType().Name))
                         window.Close()
                     End Sub
                 timer.Start()
                 GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
-            End Sub)
-        program.IsBackground = True
+            End Sub) With {.IsBackground = True}
         program.Start()
         Assert.True(program.Join(30000))
-        Assert.Equal(8, controls.Count)
-        Assert.StartsWith("AxWindowsMediaPlayer", controls.Last())
-        Assert.Equal({"Open", "Play", "Pause", "About", "Stop", "Backwards", "Forwards"}, From c In controls.Take(7).Reverse() Select c.Substring("Button ".Length))
+        Assert.Equal("Forwards,Backwards,Stop,About,Pause,Play,Open,AxWindowsMediaPlayer", shown)
     End Sub
 
     <Fact>
