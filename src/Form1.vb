@@ -9,6 +9,7 @@ Public Class Form1
             ' Playback starts right after the new file is set, without pressing Play.
             WMP1.Ctlcontrols.play()
         End If
+        openFileDialog.Dispose()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
